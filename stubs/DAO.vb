@@ -1,0 +1,13 @@
+' Stand-in for DAO's database engine: CompactDatabase copies the database without compacting it.
+Namespace DAO
+
+    Public Class DBEngine
+
+        Public Sub CompactDatabase(ByVal SrcName As String, ByVal DstName As String)
+            ' Like the engine, refuses a destination that exists already.
+            System.IO.File.Copy(SrcName, DstName, False)
+        End Sub
+
+    End Class
+
+End Namespace
