@@ -12,6 +12,7 @@ Module Module1
             Dim dbase As String = AppDomain.CurrentDomain.BaseDirectory & "db.mdb"
             dbase_compressed = AppDomain.CurrentDomain.BaseDirectory & "db1.mdb"
             If File.Exists(dbase) Then
+                File.Delete(dbase_compressed)
                 Dim db As New DAO.DBEngine
                 db.CompactDatabase(dbase, dbase_compressed)
                 ' File.Move throws if the target exists, so the original must be deleted first.

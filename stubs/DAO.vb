@@ -4,8 +4,7 @@ Namespace DAO
     Public Class DBEngine
 
         Public Sub CompactDatabase(ByVal SrcName As String, ByVal DstName As String)
-            ' Like the engine, refuses a destination that exists already.
-            System.IO.File.Copy(SrcName, DstName, False)
+            System.IO.File.Copy(SrcName, DstName)
         End Sub
 
     End Class

@@ -6,11 +6,11 @@ cd "$T" || exit 1
 ok() { if eval "$2"; then p=$((p+1)); else f=$((f+1)); echo "FAIL: $1"; fi; }
 mono DataCompact.exe
 ok nothing '[ $? = 0 ] && [ ! -e db.mdb ]'
-echo data > db.mdb; mono DataCompact.exe
+echo data > db.mdb; echo old > db1.mdb; mono DataCompact.exe
 ok compact '[ "$(cat db.mdb)" = data ] && [ ! -e db1.mdb ]'
 mv db.mdb db1.mdb; mono DataCompact.exe
 ok recover '[ "$(cat db.mdb)" = data ] && [ ! -e db1.mdb ]'
 # With no display, MsgBox throws.
-echo old > db1.mdb; DISPLAY= mono DataCompact.exe 2>&1 | grep -q Interaction.MsgBox
-ok failure '[ $? = 0 ] && [ "$(cat db.mdb)" = data ] && [ "$(cat db1.mdb)" = old ]'
+mkdir db1.mdb; DISPLAY= mono DataCompact.exe 2>&1 | grep -q Interaction.MsgBox
+ok failure '[ $? = 0 ] && [ "$(cat db.mdb)" = data ]'
 echo "$p passed, $f failed"; [ $f = 0 ]
